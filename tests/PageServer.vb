@@ -1,0 +1,49 @@
+Imports System.Collections.Concurrent
+Imports System.Net
+Imports System.Threading
+
+''' <summary>A small HTTP server on this machine for the tests: serves the bodies it holds by path.</summary>
+Public Class PageServer
+    Implements IDisposable
+
+    Public ReadOnly Bodies As New ConcurrentDictionary(Of String, Byte())
+    Private ReadOnly Listener As New HttpListener()
+
+    Public Sub New(prefix As String)
+        Listener.Prefixes.Add(prefix)
+        Listener.Start()
+        Dim serving As New Thread(AddressOf Serve) With {.IsBackground = True}
+        serving.Start()
+    End Sub
+
+    ''' <summary>A free port on 127.0.0.1.</summary>
+    Public Shared Function FreePort() As Integer
+        Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        FreePort = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+    End Function
+
+    Private Sub Serve()
+        Do
+            Dim context As HttpListenerContext
+            Try
+                context = Listener.GetContext()
+            Catch ex As Exception When Not Listener.IsListening
+                Return
+            End Try
+            Dim body As Byte() = Nothing
+            If Bodies.TryGetValue(context.Request.Url.AbsolutePath, body) Then
+                context.Response.ContentLength64 = body.Length
+                context.Response.OutputStream.Write(body, 0, body.Length)
+            Else
+                context.Response.StatusCode = 404
+            End If
+            context.Response.Close()
+        Loop
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Listener.Close()
+    End Sub
+End Class

@@ -7,6 +7,8 @@ Public Class PageServer
     Implements IDisposable
 
     Public ReadOnly Bodies As New ConcurrentDictionary(Of String, Byte())
+    ''' <summary>Milliseconds that each answer waits.</summary>
+    Public Property Delay As Integer
     Private ReadOnly Listener As New HttpListener()
 
     Public Sub New(prefix As String)
@@ -32,15 +34,21 @@ Public Class PageServer
             Catch ex As Exception When Not Listener.IsListening
                 Return
             End Try
-            Dim body As Byte() = Nothing
-            If Bodies.TryGetValue(context.Request.Url.AbsolutePath, body) Then
-                context.Response.ContentLength64 = body.Length
-                context.Response.OutputStream.Write(body, 0, body.Length)
-            Else
-                context.Response.StatusCode = 404
-            End If
-            context.Response.Close()
+            ThreadPool.QueueUserWorkItem(AddressOf Answer, context)
         Loop
+    End Sub
+
+    Private Sub Answer(state As Object)
+        Dim context = CType(state, HttpListenerContext)
+        Thread.Sleep(Delay)
+        Dim body As Byte() = Nothing
+        If Bodies.TryGetValue(context.Request.Url.AbsolutePath, body) Then
+            context.Response.ContentLength64 = body.Length
+            context.Response.OutputStream.Write(body, 0, body.Length)
+        Else
+            context.Response.StatusCode = 404
+        End If
+        context.Response.Close()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -67,6 +67,8 @@ L0:
             Dim ResponseStream As Stream = Response.GetResponseStream
             Dim IconImage As Drawing.Image = Drawing.Bitmap.FromStream(ResponseStream)
             frmMain.tabimage.Images.Add(WebBrowser1.Source.Host.ToString, IconImage)
+            ' An open response holds one of the two connections a host gets.
+            Response.Close()
             ' Requires the form to be hosted directly inside a TabPage.
             CType(Me.Parent, TabPage).ImageKey = WebBrowser1.Source.Host.ToString
             currenthost = WebBrowser1.Source.Host.ToString

@@ -1,0 +1,12 @@
+Option Strict On
+Option Explicit On
+
+Namespace My
+    Partial Friend Class MyApplication
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.Surfer_Sollabex_Express.frmMain
+        End Sub
+    End Class
+End Namespace

@@ -47,7 +47,10 @@ Public Class BrowserTests
 
     Private Shared Function FirstTab() As deftab
         Dim window = Main()
-        Return OnUi(Function() CType(window.tabs.TabPages(0).Controls(0), deftab))
+        Return OnUi(Function()
+                        window.tabs.SelectedIndex = 0
+                        Return CType(window.tabs.TabPages(0).Controls(0), deftab)
+                    End Function)
     End Function
 
     Private Shared Function Web(tab As deftab) As WebControl
@@ -176,6 +179,7 @@ Public Class BrowserTests
         Assert.Equal(count + 1, OnUi(Function() window.tabs.TabPages.Count))
         Dim opened = OnUi(Function() window.tabs.TabPages(count - 2))
         Assert.True(WaitFor(Function() opened.Text = "Third Page"))
+        Assert.True(OnUi(Function() opened.Visible AndAlso Not tab.Parent.Visible))
         Assert.Equal("http://www.example.com/third.html", Source(CType(OnUi(Function() opened.Controls(0)), deftab)))
     End Sub
 
@@ -206,6 +210,7 @@ Public Class BrowserTests
         PostToUi(Sub() window.tabs.SelectedTab = window.downloadpage)
         Assert.True(WaitFor(Function() Application.OpenForms.OfType(Of Surfer_Sollabex.adddownload)().Any()))
         Assert.Same(browsing, OnUi(Function() window.tabs.SelectedTab))
-        OnUi(Sub() Application.OpenForms.OfType(Of Surfer_Sollabex.adddownload)().Single().Close())
+        OnUi(Sub() Application.OpenForms.OfType(Of Surfer_Sollabex.adddownload)().Single().RadButton3.PerformClick())
+        Assert.True(WaitFor(Function() window.Enabled AndAlso browsing.Controls(0).Enabled))
     End Sub
 End Class

@@ -18,8 +18,9 @@ Public Class frmMain
         tabs.TabPages.Insert(tabs.TabPages.Count - 2, page)
         browser.Show()
         If selecttab Then
-            ' Mono keeps the selected index when a page is inserted there, so that index is let go first.
-            tabs.SelectedIndex = -1
+            ' Mono keeps the selected index when a page is inserted there and goes on showing the page
+            ' it showed: the selection moves off the new page and back, so that the new page shows.
+            If tabs.SelectedTab Is page Then tabs.SelectedIndex += 1
             tabs.SelectedTab = page
         End If
         If focusaddress Then browser.adcmbo.Focus()
@@ -37,6 +38,10 @@ Public Class frmMain
             Else
                 Dim download As New Surfer_Sollabex.adddownload()
                 download.ShowDialog(Me)
+                ' Mono leaves the forms that the dialog disabled so when it disposes itself (its Cancel).
+                For Each shown As Form In Application.OpenForms
+                    shown.Enabled = True
+                Next
             End If
         End If
     End Sub

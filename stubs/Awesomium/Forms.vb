@@ -118,9 +118,24 @@ Namespace Awesomium.Windows.Forms
         Public Property URL As Uri
         Public Property WebControl As WebControl
 
+        ' Mono gives a tool strip text box a preferred width of 0, lays it out by that, and does not
+        ' lay the strip out again when its size is set: the address box keeps the width set.
         Public Sub New()
-            ' Mono sizes a text box that sizes itself by its text alone, whatever Size is set.
             AutoSize = False
         End Sub
+
+        Public Overrides Function GetPreferredSize(constrainingSize As Size) As Size
+            Return New Size(Width, MyBase.GetPreferredSize(constrainingSize).Height)
+        End Function
+
+        Public Overrides Property Size As Size
+            Get
+                Return MyBase.Size
+            End Get
+            Set(value As Size)
+                MyBase.Size = value
+                If Owner IsNot Nothing Then Owner.PerformLayout()
+            End Set
+        End Property
     End Class
 End Namespace

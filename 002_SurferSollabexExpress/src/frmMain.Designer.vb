@@ -37,6 +37,7 @@ Partial Class frmMain
         Me.tabs.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tabs.ImageList = Me.tabimage
         Me.tabs.Location = New System.Drawing.Point(0, 0)
+        Me.tabs.Multiline = True
         Me.tabs.Name = "tabs"
         Me.tabs.Size = New System.Drawing.Size(1224, 655)
         Me.tabs.TabIndex = 0

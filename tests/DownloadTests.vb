@@ -35,6 +35,7 @@ Public Class DownloadTests
     End Sub
 
     <Theory>
+    <InlineData("", "/tmp/never", "Source of the file to be downloaded in empty. Please verify")>
     <InlineData("", "", "Source of the file to be downloaded in empty. Please verify")>
     <InlineData("http://127.0.0.1/file.bin", "", "Destination location is not entered! Please verify")>
     <InlineData("not a url", "/tmp/never", "Download has not been completed successfully. Please retry downloading.")>

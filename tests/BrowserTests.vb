@@ -115,10 +115,11 @@ Public Class BrowserTests
     Public Sub ReadyPageShowsAddressTitleAndFavicon()
         Dim tab = NewTab()
         Dim page = OnUi(Function() CType(tab.Parent, TabPage))
-        Site.Bodies.TryRemove("/favicon.ico", Nothing)
+        Dim icon As Byte() = Nothing
+        Site.Bodies.TryRemove("/favicon.ico", icon)
         Go(tab, Home)
         Assert.Equal(1, OnUi(Function() page.ImageIndex))
-        Site.Bodies("/favicon.ico") = Favicon()
+        Site.Bodies("/favicon.ico") = icon
         Go(tab, Second)
         Assert.Equal(Second, OnUi(Function() tab.adcmbo.Text))
         Assert.Equal(Second, OnUi(Function() tab.adcmbo.URL.ToString()))
@@ -159,10 +160,11 @@ Public Class BrowserTests
         Assert.Equal("Example Home", OnUi(Function() tab.Parent.Text))
         Ready(tab, Sub() tab.butforward.PerformClick())
         Assert.Equal(Second, Source(tab))
+        Dim original = Site.Bodies("/second.html")
         Site.Bodies("/second.html") = Encoding.UTF8.GetBytes("<title>Second Page, again</title>")
         Ready(tab, Sub() tab.butrefresh.PerformClick())
         Assert.Equal("Second Page, again", OnUi(Function() tab.Parent.Text))
-        Site.Bodies("/second.html") = Encoding.UTF8.GetBytes("<html><head><title>Second Page</title></head></html>")
+        Site.Bodies("/second.html") = original
     End Sub
 
     <Fact>

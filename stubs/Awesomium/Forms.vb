@@ -76,7 +76,10 @@ Namespace Awesomium.Windows.Forms
 
         Private Sub Client_DownloadStringCompleted(sender As Object, e As DownloadStringCompletedEventArgs) Handles Client.DownloadStringCompleted
             If e.Cancelled Then Return
-            Page.Controls.Clear()
+            ' Controls taken out of a parent are not disposed of with it, so the last page's go here.
+            For Each shown In Page.Controls.Cast(Of Control)().ToArray()
+                shown.Dispose()
+            Next
             _Title = Source.ToString()
             If e.Error IsNot Nothing Then
                 Page.Controls.Add(New Label With {.Text = e.Error.Message, .AutoSize = True})

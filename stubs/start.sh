@@ -16,11 +16,11 @@ if [ ! -f "$state/cert.pem" ]; then
         -addext "subjectAltName=DNS:smtp.mail.yahoo.com" -keyout "$state/key.pem" -out "$state/cert.pem" 2>/dev/null
 fi
 cert-sync --user "$state/cert.pem" >/dev/null
-answers() { (exec 3<>/dev/tcp/127.0.0.1/465) 2>/dev/null; }
+answers() { (exec 3<>/dev/tcp/127.0.0.1/587) 2>/dev/null; }
 if ! answers; then
     $sudo nohup /usr/bin/python3 "$here/smtp/server.py" "$state/mail" "$state/cert.pem" "$state/key.pem" \
         >"$state/server.log" 2>&1 &
     for _ in $(seq 50); do answers && break; sleep 0.2; done
     answers || { cat "$state/server.log"; exit 1; }
 fi
-echo "SMTP stand-in on 127.0.0.1:465 as smtp.mail.yahoo.com; messages land in $state/mail"
+echo "SMTP stand-in on 127.0.0.1:587 as smtp.mail.yahoo.com; messages land in $state/mail"

@@ -98,6 +98,8 @@ Public Class BrowserTests
         Assert.Equal("https://www.example.com/second.html", OnUi(Function() tab.adcmbo.Text))
         Go(tab, "cheap flights")
         Assert.Equal(New Uri("https://www.google.ae/?gfe_rd=ctrl&ei=Jw04U87eMYPf8geaxoCwCg&gws_rd=cr#q=cheap flights").ToString(), Source(tab))
+        Go(tab, "learn .net fast")
+        Assert.Equal(New Uri("https://www.google.ae/?gfe_rd=ctrl&ei=Jw04U87eMYPf8geaxoCwCg&gws_rd=cr#q=learn .net fast").ToString(), Source(tab))
     End Sub
 
     <Fact>
@@ -109,17 +111,14 @@ Public Class BrowserTests
         Assert.Equal("https://www.example.com/index.html", OnUi(Function() tab.adcmbo.Text))
         PressEnter(tab, "cheap flights")
         Assert.Equal(New Uri("https://www.google.com/search?q=cheap flights").ToString(), Source(tab))
+        PressEnter(tab, "learn .net fast")
+        Assert.Equal(New Uri("https://www.google.com/search?q=learn .net fast").ToString(), Source(tab))
     End Sub
 
     <Fact>
     Public Sub ReadyPageShowsAddressTitleAndFavicon()
         Dim tab = NewTab()
         Dim page = OnUi(Function() CType(tab.Parent, TabPage))
-        Dim icon As Byte() = Nothing
-        Site.Bodies.TryRemove("/favicon.ico", icon)
-        Go(tab, Home)
-        Assert.Equal(1, OnUi(Function() page.ImageIndex))
-        Site.Bodies("/favicon.ico") = icon
         Go(tab, Second)
         Assert.Equal(Second, OnUi(Function() tab.adcmbo.Text))
         Assert.Equal(Second, OnUi(Function() tab.adcmbo.URL.ToString()))
@@ -128,6 +127,20 @@ Public Class BrowserTests
         Assert.Equal("www.example.com", OnUi(Function() page.ImageKey))
         Assert.True(OnUi(Function() Main().tabimage.Images.ContainsKey("www.example.com")))
         Assert.False(OnUi(Function() tab.webprogress.Visible))
+
+        ' Without an icon the page is shown as ready all the same, and the host is not asked again.
+        tab = NewTab()
+        page = OnUi(Function() CType(tab.Parent, TabPage))
+        Dim icon As Byte() = Nothing
+        Site.Bodies.TryRemove("/favicon.ico", icon)
+        Go(tab, Home)
+        Site.Bodies("/favicon.ico") = icon
+        Assert.Equal(1, OnUi(Function() page.ImageIndex))
+        Assert.Equal(Home, OnUi(Function() tab.adcmbo.Text))
+        Assert.Equal("Example Home", OnUi(Function() page.Text))
+        Assert.False(OnUi(Function() tab.webprogress.Visible))
+        Go(tab, Second)
+        Assert.Equal(1, OnUi(Function() page.ImageIndex))
     End Sub
 
     <Fact>

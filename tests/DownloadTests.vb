@@ -27,10 +27,27 @@ Public Class DownloadTests
                                                      Return dialog.downloadstatus.Text
                                                  End Function))
             Assert.True(WaitFor(Function() dialog.downloadstatus.Text = "Download completed successfully"))
-            Assert.Matches("^Download progress : \d+%$", OnUi(Function() dialog.downloadprogress.Text))
+            Assert.Equal("Download progress : 100%", OnUi(Function() dialog.downloadprogress.Text))
+            Assert.Equal(100, OnUi(Function() dialog.downloadprogress.Value1))
+            Assert.Equal(served, File.ReadAllBytes(target))
+
+            ' While the length is not known, no percentage is shown.
+            server.WithoutLength = True
+            Dim shown As New List(Of String)
+            OnUi(Sub() AddHandler dialog.downloadprogress.TextChanged, Sub() shown.Add(dialog.downloadprogress.Text))
+            OnUi(Sub() dialog.RadButton2.PerformClick())
+            Assert.True(WaitFor(Function() dialog.downloadstatus.Text = "Download completed successfully"))
+            Assert.All(shown, Sub(text) Assert.Matches("^Download progress : \d+%$", text))
+            Assert.Equal(served, File.ReadAllBytes(target))
+
+            ' A failure after the start is not shown as success.
+            OnUi(Sub()
+                     dialog.from.Text = url & "missing.bin"
+                     dialog.RadButton2.PerformClick()
+                 End Sub)
+            Assert.True(WaitFor(Function() dialog.downloadstatus.Text = "Download not completed"))
             OnUi(Sub() dialog.Close())
         End Using
-        Assert.Equal(served, File.ReadAllBytes(target))
         File.Delete(target)
     End Sub
 

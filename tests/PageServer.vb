@@ -9,6 +9,8 @@ Public Class PageServer
     Public ReadOnly Bodies As New ConcurrentDictionary(Of String, Byte())
     ''' <summary>Milliseconds that each answer waits.</summary>
     Public Property Delay As Integer
+    ''' <summary>Whether answers leave out the length of the body.</summary>
+    Public Property WithoutLength As Boolean
     Private ReadOnly Listener As New HttpListener()
 
     Public Sub New(prefix As String)
@@ -43,7 +45,7 @@ Public Class PageServer
         Thread.Sleep(Delay)
         Dim body As Byte() = Nothing
         If Bodies.TryGetValue(context.Request.Url.AbsolutePath, body) Then
-            context.Response.ContentLength64 = body.Length
+            If Not WithoutLength Then context.Response.ContentLength64 = body.Length
             context.Response.OutputStream.Write(body, 0, body.Length)
         Else
             context.Response.StatusCode = 404

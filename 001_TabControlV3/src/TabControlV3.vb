@@ -13,6 +13,7 @@ Public Class TabControlV3
         Dim backBrush As Brush = New SolidBrush(Color.Black)
 
         e.Graphics.FillRectangle(backBrush, ControlRect)
+        backBrush.Dispose()
 
         ' Painting from the last tab to the first puts lower-index tabs over their right
         ' neighbours where they overlap.
@@ -41,6 +42,10 @@ Public Class TabControlV3
                 e.Graphics.FillRectangle(myLinearGradientBrush, tabRect2)
                 e.Graphics.FillRectangle(myLinearGradientBrush3, tabRect3)
                 e.Graphics.DrawString(TabPages(i).Text, Fuente, Brushes.White, tabRect.X, tabRect.Y + 1)
+                Fuente.Dispose()
+                myLinearGradientBrush.Dispose()
+                myLinearGradientBrush2.Dispose()
+                myLinearGradientBrush3.Dispose()
 
             End If
         Next
@@ -66,6 +71,10 @@ Public Class TabControlV3
             e.Graphics.FillRectangle(myLinearGradientBrush, tabRect2)
             e.Graphics.FillRectangle(myLinearGradientBrush3, tabRect3)
             e.Graphics.DrawString(TabPages(SelectedIndex).Text, Fuente, Brushes.White, tabRect.X, tabRect.Y + 1)
+            Fuente.Dispose()
+            myLinearGradientBrush.Dispose()
+            myLinearGradientBrush2.Dispose()
+            myLinearGradientBrush3.Dispose()
         End If
     End Sub
 
@@ -76,6 +85,7 @@ Public Class TabControlV3
         Dim tabRect As Rectangle = GetTabRect(e.Index) 'get the bounds of the tab being drawn.
 
         e.Graphics.FillRectangle(backBrush, tabRect)
+        backBrush.Dispose()
 
     End Sub
 End Class

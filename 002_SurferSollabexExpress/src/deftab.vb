@@ -14,12 +14,15 @@ Public NotInheritable Class deftab
         If adcmbo.Text.Contains(".com") Or adcmbo.Text.Contains(".net") Or adcmbo.Text.Contains(".org") Then
             Try
                 WebBrowser1.Source = New Uri(adcmbo.Text)
-            Catch ex As UriFormatException
+            Catch ex As UriFormatException When Uri.TryCreate("https://" + adcmbo.Text, UriKind.Absolute, Nothing)
                 WebBrowser1.Source = New Uri("https://" + adcmbo.Text)
                 adcmbo.Text = "https://" + adcmbo.Text
+            Catch ex As UriFormatException
+                ' Text such as "learn .net fast" is no address, so it is searched for.
+                WebBrowser1.Source = New Uri("https://www.google.ae/?gfe_rd=ctrl&ei=Jw04U87eMYPf8geaxoCwCg&gws_rd=cr#q=" + Uri.EscapeDataString(adcmbo.Text))
             End Try
         Else
-            WebBrowser1.Source = New Uri("https://www.google.ae/?gfe_rd=ctrl&ei=Jw04U87eMYPf8geaxoCwCg&gws_rd=cr#q=" + adcmbo.Text)
+            WebBrowser1.Source = New Uri("https://www.google.ae/?gfe_rd=ctrl&ei=Jw04U87eMYPf8geaxoCwCg&gws_rd=cr#q=" + Uri.EscapeDataString(adcmbo.Text))
 
         End If
 
@@ -45,20 +48,22 @@ L0:
             If adcmbo.Text.Contains(".com") Or adcmbo.Text.Contains(".net") Or adcmbo.Text.Contains(".org") Then
                 Try
                     WebBrowser1.Source = New Uri(adcmbo.Text)
-                Catch ex As UriFormatException
+                Catch ex As UriFormatException When Uri.TryCreate("https://" + adcmbo.Text, UriKind.Absolute, Nothing)
                     WebBrowser1.Source = New Uri("https://" + adcmbo.Text)
                     adcmbo.Text = "https://" + adcmbo.Text
+                Catch ex As UriFormatException
+                    WebBrowser1.Source = New Uri("https://www.google.com/search?q=" + Uri.EscapeDataString(adcmbo.Text))
                 End Try
             Else
-                WebBrowser1.Source = New Uri("https://www.google.com/search?q=" + adcmbo.Text)
+                WebBrowser1.Source = New Uri("https://www.google.com/search?q=" + Uri.EscapeDataString(adcmbo.Text))
             End If
         End If
     End Sub
 
     Private Sub Awesomium_Windows_Forms_WebControl_DocumentReady(sender As System.Object, e As Awesomium.Core.DocumentReadyEventArgs) Handles WebBrowser1.DocumentReady
         On Error GoTo L0
-        ' The icon is fetched only when the host changes, and currenthost is set only after the
-        ' image loads, so a failed fetch is retried on the next page.
+        ' The icon is fetched only when the host changes, and a host whose icon fails is not asked
+        ' again: L0 sets currenthost too.
         If WebBrowser1.Source.Host.ToString <> currenthost Then
             Dim myimagelink As String = "http://" + WebBrowser1.Source.Host.ToString + "/favicon.ico"
 
@@ -73,6 +78,7 @@ L0:
             CType(Me.Parent, TabPage).ImageKey = WebBrowser1.Source.Host.ToString
             currenthost = WebBrowser1.Source.Host.ToString
         End If
+L1:
         adcmbo.Text = WebBrowser1.Source.ToString
         Me.Parent.Text = WebBrowser1.Title
         frmMain.Text = WebBrowser1.Title + " - Surfer Sollabex Express"
@@ -80,10 +86,11 @@ L0:
 
         webprogress.Visible = False
         Exit Sub
-' Reached on any error above, so the address box, titles and progress bar keep their old state
-' here.
+' Reached when the icon cannot be fetched or read; the page is then shown as ready from L1.
 L0:
         CType(Me.Parent, TabPage).ImageIndex = 1
+        currenthost = WebBrowser1.Source.Host.ToString
+        Resume L1
 
     End Sub
 

@@ -18,7 +18,7 @@ Public Class Mailer
             ' whatever Credentials already holds.
             SmtpServer.UseDefaultCredentials = False
             SmtpServer.Credentials = New Net.NetworkCredential(username.Text, password.Text)
-            SmtpServer.Port = 465
+            SmtpServer.Port = 587
             SmtpServer.EnableSsl = True
             SmtpServer.Host = "smtp.mail.yahoo.com"
 

@@ -54,16 +54,23 @@ L0:
         Dim bytesin As Double = Double.Parse(e.BytesReceived.ToString)
         Dim totalbytes As Double = Double.Parse(e.TotalBytesToReceive.ToString)
         Dim percentage As Double
+        ' The total is -1 while the length of the file is not known.
+        If e.TotalBytesToReceive <= 0 Then Exit Sub
         ' For example, 512 of 2048 bytes gives 25.
         percentage = bytesin / totalbytes * 100
-        downloadprogress.Maximum = Integer.Parse(Math.Truncate(percentage).ToString)
+        downloadprogress.Value1 = Integer.Parse(Math.Truncate(percentage).ToString)
         ' Convert.ToInt32 rounds while the line above truncates, so 99.6 shows 100% here but 99
         ' above.
         downloadprogress.Text = "Download progress : " & Convert.ToInt32(percentage).ToString & "%"
     End Sub
 
     Private Sub client_DownloadCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
-        downloadstatus.Text = "Download completed successfully"
+        ' Failures after the start, such as a missing file or a lost connection, arrive here.
+        If e.Error IsNot Nothing Or e.Cancelled Then
+            downloadstatus.Text = "Download not completed"
+        Else
+            downloadstatus.Text = "Download completed successfully"
+        End If
 
     End Sub
 

@@ -118,10 +118,28 @@ Namespace Telerik.WinControls.UI
         Inherits RadItem
     End Class
 
+    ''' <summary>A status strip item that fills the part Value1 / Maximum of its width behind its Text.</summary>
     Public Class RadProgressBarElement
         Inherits RadItem
 
-        Public Property Maximum As Integer
+        Private progress As Integer
+        Public Property Maximum As Integer = 100
+
+        Public Property Value1 As Integer
+            Get
+                Return progress
+            End Get
+            Set(value As Integer)
+                progress = value
+                Invalidate()
+            End Set
+        End Property
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            e.Graphics.FillRectangle(SystemBrushes.Highlight, 0, 0, CInt(Width * CLng(progress) \ Maximum), Height)
+            MyBase.OnPaint(e)
+        End Sub
+
         Public Property SeparatorColor1 As Color
         Public Property SeparatorColor2 As Color
         Public Property SeparatorColor3 As Color

@@ -1,7 +1,7 @@
 #!/usr/bin/python3
-"""Stand-in for the mail server that Mailer names (smtp.mail.yahoo.com, port 465).
+"""Stand-in for the mail server that Mailer names (smtp.mail.yahoo.com, port 587).
 
-A small SMTP server on 127.0.0.1:465 on aiosmtpd: it offers STARTTLS with the given certificate,
+A small SMTP server on 127.0.0.1:587 on aiosmtpd: it offers STARTTLS with the given certificate,
 accepts any sign-in (sign-in services are not rebuilt) and writes each message it receives, as
 received, to a file of its own in the given folder.
 Usage: server.py FOLDER CERT.pem KEY.pem
@@ -38,5 +38,5 @@ loop = asyncio.new_event_loop()
 loop.run_until_complete(loop.create_server(
     lambda: SMTP(Store(), hostname="smtp.mail.yahoo.com", tls_context=context,
                  authenticator=accept_sign_in),
-    "127.0.0.1", 465))
+    "127.0.0.1", 587))
 loop.run_forever()

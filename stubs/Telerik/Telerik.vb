@@ -1,5 +1,5 @@
 ' Stand-in for Telerik UI for WinForms, which no registry here serves: only the types and members
-' that part 003's dialogs use, each built on the plain Windows Forms type that does the same work.
+' that SurferSollabex's dialogs use, each built on the plain Windows Forms type that does the same work.
 ' Look-only properties (themes, separators, wrapping) are kept as plain properties.
 Imports System.ComponentModel
 

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The main window: one page of tabs for each deftab, followed by the Mailer and Download pages,
-''' which open part 003's dialogs. Its tabs wrap into rows: Mono gives a tab scrolled out of a
+''' which open SurferSollabex's dialogs. Its tabs wrap into rows: Mono gives a tab scrolled out of a
 ''' single row an empty rectangle, which TabControlV3 cannot paint.
 ''' </summary>
 Public Class frmMain

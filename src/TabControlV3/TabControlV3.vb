@@ -20,32 +20,30 @@ Public Class TabControlV3
         For i As Integer = TabPages.Count - 1 To 0 Step -1
             If Not SelectedIndex = i Then
                 Dim tabRect As Rectangle = GetTabRect(i)
-                Dim tabRect2 As Rectangle = GetTabRect(i)
-                Dim tabRect3 As Rectangle = GetTabRect(i)
-                Dim tabRect4 As Rectangle = GetTabRect(i)
+                Dim topBandRect As Rectangle = GetTabRect(i)
+                Dim squareRect As Rectangle = GetTabRect(i)
                 Dim Fuente As New Font("Arial", 8)
 
-                tabRect = New Rectangle(tabRect.X, tabRect.Y, tabRect.Width, tabRect.Height)
-                Dim myLinearGradientBrush2 As New Drawing2D.LinearGradientBrush(tabRect, Color.DarkGray, Color.Black, 90.0F, True)
+                Dim tabBrush As New Drawing2D.LinearGradientBrush(tabRect, Color.DarkGray, Color.Black, 90.0F, True)
 
                 ' The lighter top band is 1/2.5 of the tab height, for example 22 / 2.5 = 8.8,
                 ' which becomes 9 px.
-                tabRect2 = New Rectangle(tabRect2.X, tabRect2.Y, tabRect2.Width, CInt(tabRect2.Height / 2.5))
-                Dim myLinearGradientBrush As New Drawing2D.LinearGradientBrush(tabRect2, Color.Gray, Color.DarkGray, 90.0F, True)
+                topBandRect = New Rectangle(topBandRect.X, topBandRect.Y, topBandRect.Width, CInt(topBandRect.Height / 2.5))
+                Dim topBandBrush As New Drawing2D.LinearGradientBrush(topBandRect, Color.Gray, Color.DarkGray, 90.0F, True)
 
                 ' The 16x16 square ends 3 px inside the right edge, so a tab at X=0 with width 80
                 ' gets the square at X=61.
-                tabRect3 = New Rectangle(tabRect3.X + tabRect.Width - 19, tabRect3.Y + 2, 16, 16)
-                Dim myLinearGradientBrush3 As New Drawing2D.LinearGradientBrush(tabRect3, Color.Gray, Color.DarkRed, 90.0F, True)
+                squareRect = New Rectangle(squareRect.X + tabRect.Width - 19, squareRect.Y + 2, 16, 16)
+                Dim squareBrush As New Drawing2D.LinearGradientBrush(squareRect, Color.Gray, Color.DarkRed, 90.0F, True)
 
-                e.Graphics.FillRectangle(myLinearGradientBrush2, tabRect)
-                e.Graphics.FillRectangle(myLinearGradientBrush, tabRect2)
-                e.Graphics.FillRectangle(myLinearGradientBrush3, tabRect3)
+                e.Graphics.FillRectangle(tabBrush, tabRect)
+                e.Graphics.FillRectangle(topBandBrush, topBandRect)
+                e.Graphics.FillRectangle(squareBrush, squareRect)
                 e.Graphics.DrawString(TabPages(i).Text, Fuente, Brushes.White, tabRect.X, tabRect.Y + 1)
                 Fuente.Dispose()
-                myLinearGradientBrush.Dispose()
-                myLinearGradientBrush2.Dispose()
-                myLinearGradientBrush3.Dispose()
+                topBandBrush.Dispose()
+                tabBrush.Dispose()
+                squareBrush.Dispose()
 
             End If
         Next
@@ -54,27 +52,26 @@ Public Class TabControlV3
         ' SelectedIndex is -1 when there is no selection.
         If Not SelectedIndex = -1 Then
             Dim tabRect As Rectangle = GetTabRect(SelectedIndex)
-            Dim tabRect2 As Rectangle = GetTabRect(SelectedIndex)
-            Dim tabRect3 As Rectangle = GetTabRect(SelectedIndex)
+            Dim topBandRect As Rectangle = GetTabRect(SelectedIndex)
+            Dim squareRect As Rectangle = GetTabRect(SelectedIndex)
             Dim Fuente As New Font("Arial", 8)
 
-            tabRect = New Rectangle(tabRect.X, tabRect.Y, tabRect.Width, tabRect.Height)
-            Dim myLinearGradientBrush2 As New Drawing2D.LinearGradientBrush(tabRect, Color.Gray, Color.Black, 90.0F, True)
+            Dim tabBrush As New Drawing2D.LinearGradientBrush(tabRect, Color.Gray, Color.Black, 90.0F, True)
 
-            tabRect2 = New Rectangle(tabRect2.X, tabRect2.Y, tabRect2.Width, CInt(tabRect2.Height / 2.5))
-            Dim myLinearGradientBrush As New Drawing2D.LinearGradientBrush(tabRect2, Color.White, Color.Gray, 90.0F, True)
+            topBandRect = New Rectangle(topBandRect.X, topBandRect.Y, topBandRect.Width, CInt(topBandRect.Height / 2.5))
+            Dim topBandBrush As New Drawing2D.LinearGradientBrush(topBandRect, Color.White, Color.Gray, 90.0F, True)
 
-            tabRect3 = New Rectangle(tabRect3.X + tabRect.Width - 19, tabRect3.Y + 2, 16, 16)
-            Dim myLinearGradientBrush3 As New Drawing2D.LinearGradientBrush(tabRect3, Color.White, Color.Red, 90.0F, True)
+            squareRect = New Rectangle(squareRect.X + tabRect.Width - 19, squareRect.Y + 2, 16, 16)
+            Dim squareBrush As New Drawing2D.LinearGradientBrush(squareRect, Color.White, Color.Red, 90.0F, True)
 
-            e.Graphics.FillRectangle(myLinearGradientBrush2, tabRect)
-            e.Graphics.FillRectangle(myLinearGradientBrush, tabRect2)
-            e.Graphics.FillRectangle(myLinearGradientBrush3, tabRect3)
+            e.Graphics.FillRectangle(tabBrush, tabRect)
+            e.Graphics.FillRectangle(topBandBrush, topBandRect)
+            e.Graphics.FillRectangle(squareBrush, squareRect)
             e.Graphics.DrawString(TabPages(SelectedIndex).Text, Fuente, Brushes.White, tabRect.X, tabRect.Y + 1)
             Fuente.Dispose()
-            myLinearGradientBrush.Dispose()
-            myLinearGradientBrush2.Dispose()
-            myLinearGradientBrush3.Dispose()
+            topBandBrush.Dispose()
+            tabBrush.Dispose()
+            squareBrush.Dispose()
         End If
     End Sub
 

@@ -2,7 +2,6 @@ Imports Awesomium.Core
 Imports System.Net
 Imports System.IO
 Public NotInheritable Class deftab
-    Dim networkavailablity As Boolean
     Dim currenthost As String
     Private Sub deftab_Resize(sender As System.Object, e As System.EventArgs) Handles Me.Resize
         adcmbo.Size = ToolStrip1.Size - My.Settings.adcmboredsize
@@ -60,23 +59,23 @@ L0:
         End If
     End Sub
 
-    Private Sub Awesomium_Windows_Forms_WebControl_DocumentReady(sender As System.Object, e As Awesomium.Core.DocumentReadyEventArgs) Handles WebBrowser1.DocumentReady
+    Private Sub WebBrowser1_DocumentReady(sender As System.Object, e As Awesomium.Core.DocumentReadyEventArgs) Handles WebBrowser1.DocumentReady
         On Error GoTo L0
         ' The icon is fetched only when the host changes, and a host whose icon fails is not asked
         ' again: L0 sets currenthost too.
-        If WebBrowser1.Source.Host.ToString <> currenthost Then
-            Dim myimagelink As String = "http://" + WebBrowser1.Source.Host.ToString + "/favicon.ico"
+        If WebBrowser1.Source.Host <> currenthost Then
+            Dim myimagelink As String = "http://" + WebBrowser1.Source.Host + "/favicon.ico"
 
             Dim Request As WebRequest = WebRequest.Create(myimagelink)
             Dim Response As HttpWebResponse = Request.GetResponse
             Dim ResponseStream As Stream = Response.GetResponseStream
             Dim IconImage As Drawing.Image = Drawing.Bitmap.FromStream(ResponseStream)
-            frmMain.tabimage.Images.Add(WebBrowser1.Source.Host.ToString, IconImage)
+            frmMain.tabimage.Images.Add(WebBrowser1.Source.Host, IconImage)
             ' An open response holds one of the two connections a host gets.
             Response.Close()
             ' Requires the form to be hosted directly inside a TabPage.
-            CType(Me.Parent, TabPage).ImageKey = WebBrowser1.Source.Host.ToString
-            currenthost = WebBrowser1.Source.Host.ToString
+            CType(Me.Parent, TabPage).ImageKey = WebBrowser1.Source.Host
+            currenthost = WebBrowser1.Source.Host
         End If
 L1:
         adcmbo.Text = WebBrowser1.Source.ToString
@@ -89,12 +88,12 @@ L1:
 ' Reached when the icon cannot be fetched or read; the page is then shown as ready from L1.
 L0:
         CType(Me.Parent, TabPage).ImageIndex = 1
-        currenthost = WebBrowser1.Source.Host.ToString
+        currenthost = WebBrowser1.Source.Host
         Resume L1
 
     End Sub
 
-    Private Sub Awesomium_Windows_Forms_WebControl_LoadingFrame(sender As System.Object, e As Awesomium.Core.LoadingFrameEventArgs) Handles WebBrowser1.LoadingFrame
+    Private Sub WebBrowser1_LoadingFrame(sender As System.Object, e As Awesomium.Core.LoadingFrameEventArgs) Handles WebBrowser1.LoadingFrame
         webprogress.Visible = True
         Dim b As Integer
         With webprogress
@@ -104,13 +103,13 @@ L0:
         End With
 
         ' 11 steps of 35 ms hold the UI thread for about 385 ms per frame.
-        For b = 0 To 50 Step 5
+        For b = 0 To webprogress.Maximum Step webprogress.Step
             webprogress.Value = b
             System.Threading.Thread.Sleep(35)
         Next
     End Sub
 
-    Private Sub Awesomium_Windows_Forms_WebControl_ShowCreatedWebView(sender As System.Object, e As Awesomium.Core.ShowCreatedWebViewEventArgs) Handles WebBrowser1.ShowCreatedWebView
+    Private Sub WebBrowser1_ShowCreatedWebView(sender As System.Object, e As Awesomium.Core.ShowCreatedWebViewEventArgs) Handles WebBrowser1.ShowCreatedWebView
 
         frmMain.addtab(True, True)
         ' Assumes addtab places the new page third from the end, and that its first control is a

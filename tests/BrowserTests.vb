@@ -225,7 +225,7 @@ Public Class BrowserTests
         PostToUi(Sub() window.tabs.SelectedTab = window.downloadpage)
         Assert.True(WaitFor(Function() Application.OpenForms.OfType(Of Surfer_Sollabex.adddownload)().Any()))
         Assert.Same(browsing, OnUi(Function() window.tabs.SelectedTab))
-        OnUi(Sub() Application.OpenForms.OfType(Of Surfer_Sollabex.adddownload)().Single().RadButton3.PerformClick())
+        OnUi(Sub() Application.OpenForms.OfType(Of Surfer_Sollabex.adddownload)().Single().butcancel.PerformClick())
         Assert.True(WaitFor(Function() window.Enabled AndAlso browsing.Controls(0).Enabled))
     End Sub
 End Class

@@ -23,7 +23,7 @@ Public Class DownloadTests
             server.Bodies("/file.bin") = served
             Dim dialog = Open(url & "file.bin", target)
             Assert.Equal("Download started", OnUi(Function()
-                                                     dialog.RadButton2.PerformClick()
+                                                     dialog.butok.PerformClick()
                                                      Return dialog.downloadstatus.Text
                                                  End Function))
             Assert.True(WaitFor(Function() dialog.downloadstatus.Text = "Download completed successfully"))
@@ -35,7 +35,7 @@ Public Class DownloadTests
             server.WithoutLength = True
             Dim shown As New List(Of String)
             OnUi(Sub() AddHandler dialog.downloadprogress.TextChanged, Sub() shown.Add(dialog.downloadprogress.Text))
-            OnUi(Sub() dialog.RadButton2.PerformClick())
+            OnUi(Sub() dialog.butok.PerformClick())
             Assert.True(WaitFor(Function() dialog.downloadstatus.Text = "Download completed successfully"))
             Assert.All(shown, Sub(text) Assert.Matches("^Download progress : \d+%$", text))
             Assert.Equal(served, File.ReadAllBytes(target))
@@ -43,7 +43,7 @@ Public Class DownloadTests
             ' A failure after the start is not shown as success.
             OnUi(Sub()
                      dialog.from.Text = url & "missing.bin"
-                     dialog.RadButton2.PerformClick()
+                     dialog.butok.PerformClick()
                  End Sub)
             Assert.True(WaitFor(Function() dialog.downloadstatus.Text = "Download not completed"))
             OnUi(Sub() dialog.Close())
@@ -58,7 +58,7 @@ Public Class DownloadTests
     <InlineData("not a url", "/tmp/never", "Download has not been completed successfully. Please retry downloading.")>
     Public Sub RefusesWhatItCannotDownload(url As String, target As String, message As String)
         Dim dialog = Open(url, target)
-        PostToUi(Sub() dialog.RadButton2.PerformClick())
+        PostToUi(Sub() dialog.butok.PerformClick())
         Assert.Equal(message, CloseMsgBox())
         Assert.Equal("Download not started", OnUi(Function() dialog.downloadstatus.Text))
         OnUi(Sub() dialog.Close())
@@ -75,7 +75,7 @@ Public Class DownloadTests
         Dim expected = If(My.Computer.Network.IsAvailable, "Network Status : Connected", "Network status : Disconnected")
         Assert.Equal(expected, OnUi(Function() dialog.status.Text))
         Assert.True(OnUi(Function()
-                             dialog.RadButton3.PerformClick()
+                             dialog.butcancel.PerformClick()
                              Return dialog.IsDisposed
                          End Function))
     End Sub

@@ -26,8 +26,8 @@ Partial Class adddownload
         Me.from = New Telerik.WinControls.UI.RadTextBox()
         Me.destination = New Telerik.WinControls.UI.RadTextBox()
         Me.RadLabel2 = New Telerik.WinControls.UI.RadLabel()
-        Me.RadButton2 = New Telerik.WinControls.UI.RadButton()
-        Me.RadButton3 = New Telerik.WinControls.UI.RadButton()
+        Me.butok = New Telerik.WinControls.UI.RadButton()
+        Me.butcancel = New Telerik.WinControls.UI.RadButton()
         Me.RadStatusStrip1 = New Telerik.WinControls.UI.RadStatusStrip()
         Me.status = New Telerik.WinControls.UI.RadLabelElement()
         Me.downloadprogress = New Telerik.WinControls.UI.RadProgressBarElement()
@@ -38,8 +38,8 @@ Partial Class adddownload
         CType(Me.from, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.destination, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RadLabel2, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.RadButton2, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.RadButton3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.butok, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.butcancel, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RadStatusStrip1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -75,23 +75,23 @@ Partial Class adddownload
         Me.RadLabel2.TabIndex = 3
         Me.RadLabel2.Text = "Save to :"
         '
-        'RadButton2
+        'butok
         '
-        Me.RadButton2.Location = New System.Drawing.Point(194, 61)
-        Me.RadButton2.Name = "RadButton2"
-        Me.RadButton2.Size = New System.Drawing.Size(110, 24)
-        Me.RadButton2.TabIndex = 0
-        Me.RadButton2.Text = "&OK"
-        Me.RadButton2.ThemeName = "TelerikMetroBlue"
+        Me.butok.Location = New System.Drawing.Point(194, 61)
+        Me.butok.Name = "butok"
+        Me.butok.Size = New System.Drawing.Size(110, 24)
+        Me.butok.TabIndex = 0
+        Me.butok.Text = "&OK"
+        Me.butok.ThemeName = "TelerikMetroBlue"
         '
-        'RadButton3
+        'butcancel
         '
-        Me.RadButton3.Location = New System.Drawing.Point(310, 61)
-        Me.RadButton3.Name = "RadButton3"
-        Me.RadButton3.Size = New System.Drawing.Size(110, 24)
-        Me.RadButton3.TabIndex = 1
-        Me.RadButton3.Text = "&Cancel"
-        Me.RadButton3.ThemeName = "TelerikMetroBlue"
+        Me.butcancel.Location = New System.Drawing.Point(310, 61)
+        Me.butcancel.Name = "butcancel"
+        Me.butcancel.Size = New System.Drawing.Size(110, 24)
+        Me.butcancel.TabIndex = 1
+        Me.butcancel.Text = "&Cancel"
+        Me.butcancel.ThemeName = "TelerikMetroBlue"
         '
         'RadStatusStrip1
         '
@@ -148,8 +148,8 @@ Partial Class adddownload
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(427, 124)
         Me.Controls.Add(Me.RadStatusStrip1)
-        Me.Controls.Add(Me.RadButton3)
-        Me.Controls.Add(Me.RadButton2)
+        Me.Controls.Add(Me.butcancel)
+        Me.Controls.Add(Me.butok)
         Me.Controls.Add(Me.destination)
         Me.Controls.Add(Me.RadLabel2)
         Me.Controls.Add(Me.from)
@@ -165,8 +165,8 @@ Partial Class adddownload
         CType(Me.from, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.destination, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.RadLabel2, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.RadButton2, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.RadButton3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.butok, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.butcancel, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.RadStatusStrip1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
@@ -176,8 +176,8 @@ Partial Class adddownload
     Friend WithEvents from As Telerik.WinControls.UI.RadTextBox
     Friend WithEvents destination As Telerik.WinControls.UI.RadTextBox
     Friend WithEvents RadLabel2 As Telerik.WinControls.UI.RadLabel
-    Friend WithEvents RadButton2 As Telerik.WinControls.UI.RadButton
-    Friend WithEvents RadButton3 As Telerik.WinControls.UI.RadButton
+    Friend WithEvents butok As Telerik.WinControls.UI.RadButton
+    Friend WithEvents butcancel As Telerik.WinControls.UI.RadButton
     Friend WithEvents RadStatusStrip1 As Telerik.WinControls.UI.RadStatusStrip
     Friend WithEvents status As Telerik.WinControls.UI.RadLabelElement
     Friend WithEvents downloadprogress As Telerik.WinControls.UI.RadProgressBarElement

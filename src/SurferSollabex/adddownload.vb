@@ -22,11 +22,11 @@ Public Class adddownload
             status.Text = "Network status : Disconnected"
         End If
     End Sub
-    Private Sub RadButton3_Click(sender As System.Object, e As System.EventArgs) Handles RadButton3.Click
+    Private Sub butcancel_Click(sender As System.Object, e As System.EventArgs) Handles butcancel.Click
         Me.Dispose()
     End Sub
 
-    Private Sub RadButton2_Click(sender As System.Object, e As System.EventArgs) Handles RadButton2.Click
+    Private Sub butok_Click(sender As System.Object, e As System.EventArgs) Handles butok.Click
         On Error GoTo L0
         If from.Text <> "" And destination.Text <> "" Then
             Dim client As New Net.WebClient

@@ -51,14 +51,14 @@ L0:
     End Sub
 
     Private Sub client_ProgressChanged(sender As Object, e As Net.DownloadProgressChangedEventArgs)
-        Dim bytesin As Double = Double.Parse(e.BytesReceived.ToString)
-        Dim totalbytes As Double = Double.Parse(e.TotalBytesToReceive.ToString)
+        Dim bytesin As Double = e.BytesReceived
+        Dim totalbytes As Double = e.TotalBytesToReceive
         Dim percentage As Double
         ' The total is -1 while the length of the file is not known.
         If e.TotalBytesToReceive <= 0 Then Exit Sub
         ' For example, 512 of 2048 bytes gives 25.
         percentage = bytesin / totalbytes * 100
-        downloadprogress.Value1 = Integer.Parse(Math.Truncate(percentage).ToString)
+        downloadprogress.Value1 = CInt(Math.Truncate(percentage))
         ' Convert.ToInt32 rounds while the line above truncates, so 99.6 shows 100% here but 99
         ' above.
         downloadprogress.Text = "Download progress : " & Convert.ToInt32(percentage).ToString & "%"

@@ -22,7 +22,6 @@ Public Class Mailer
             SmtpServer.EnableSsl = True
             SmtpServer.Host = "smtp.mail.yahoo.com"
 
-            mail = New MailMessage()
             ' The sign-in name is also the sender address, so a malformed one throws here before
             ' anything is sent.
             mail.From = New MailAddress(username.Text)

@@ -4,7 +4,7 @@ Imports System.Text
 Imports Awesomium.Windows.Forms
 Imports Surfer_Sollabex_Express
 
-''' <summary>The browser tab's jobs, through frmMain's default instance as the program joins them.</summary>
+''' <summary>The browser tab's work, through frmMain's default instance as the program opens it.</summary>
 Public Class BrowserTests
     Private Const Home = "http://www.example.com/index.html"
     Private Const Second = "http://www.example.com/second.html"
